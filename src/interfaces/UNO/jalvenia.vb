@@ -22,8 +22,8 @@ Namespace interfaces.QUAVAVAN.interfaces.UNO
         Public Function f_bln_traerEquipos(ByVal p_str_plantillaEquipos As String, ByVal p_str_plantillaClientes As String, ByVal p_str_valores() As String, ByVal p_str_tablaTerceros As String, ByVal p_str_empresa As String, ByVal p_str_tablaConfig As String, ByVal p_str_tablaCatalogo As String, ByVal p_str_tablaEquipos As String, ByVal p_str_licencia As String) As Boolean
             Dim str_momento As String = Now.ToString("yyyyMMddHHmmss")
             Dim dtt_equipos As DataTable = f_dtt_datos(p_str_plantillaEquipos, p_str_valores)
-            For Each dtr_equipo As DataRow In dtt_equipos.Rows
-                s_guardar(f_dtt_datos(p_str_plantillaClientes, New String() {"19000101", dtr_equipo("tercero").ToString}), p_str_tablaTerceros)
+            For Each dtr_cliente As DataRow In dtt_equipos.DefaultView.ToTable(True, "tercero").Rows
+                s_guardar(f_dtt_datos(p_str_plantillaClientes, New String() {"19000101", dtr_cliente(0).ToString}), p_str_tablaTerceros)
             Next
             s_guardar(dtt_equipos.DefaultView.ToTable(False, "codigo", "descripcion"), p_str_tablaCatalogo)
             s_guardar(dtt_equipos, p_str_tablaEquipos)
