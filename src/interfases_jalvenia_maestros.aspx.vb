@@ -13,15 +13,15 @@ Partial Class interfases_jalvenia_maestros
         Me.lbl_fechaRepuestos.Text = samm_logica.Aplicacion.f_str_parametroGeneral("fecharepuestos", "interfaz", web.f_str_empresaActual("gen_config"))
         If Me.lbl_fechaClientes.Text <> "" Then
             Me.lbl_fechaClientes0.Text = Me.lbl_fechaClientes.Text.Substring(0, 8)
-            Me.lbl_numClientes.Text = CType((New interfaces.QUAVAVAN.interfaces.UNO.jalvenia).f_int_numeroRegistros(web.f_str_textoArchivo("plantillas/asw/numeroclientes.txt"), New String() {Me.lbl_fechaClientes0.Text}), Global.System.String)
+            Me.lbl_numClientes.Text = (New interfaces.QUAVAVAN.interfaces.UNO.jalvenia).f_int_numeroRegistros(web.f_str_textoArchivo("plantillas/asw/numeroclientes.txt"), New String() {Me.lbl_fechaClientes0.Text})
         End If
         If Me.lbl_fechaEquipos.Text <> "" Then
             Me.lbl_fechaEquipos0.Text = Me.lbl_fechaEquipos.Text.Substring(0, 8)
-            Me.lbl_numEquipos.Text = CType((New interfaces.QUAVAVAN.interfaces.UNO.jalvenia).f_int_numeroRegistros(web.f_str_textoArchivo("plantillas/asw/numeroequipos.txt"), New String() {Me.lbl_fechaEquipos0.Text}), Global.System.String)
+            Me.lbl_numEquipos.Text = (New interfaces.QUAVAVAN.interfaces.UNO.jalvenia).f_int_numeroRegistros(web.f_str_textoArchivo("plantillas/asw/numeroequipos.txt"), New String() {Me.lbl_fechaEquipos0.Text})
         End If
         If Me.lbl_fechaRepuestos.Text <> "" Then
             Me.lbl_fechaRepuestos0.Text = Me.lbl_fechaRepuestos.Text.Substring(0, 8)
-            Me.lbl_numRepuestos.Text = CType((New interfaces.QUAVAVAN.interfaces.UNO.jalvenia).f_int_numeroRegistros(web.f_str_textoArchivo("plantillas/asw/numerorepuestos.txt"), New String() {Me.lbl_fechaRepuestos0.Text}), Global.System.String)
+            Me.lbl_numRepuestos.Text = (New interfaces.QUAVAVAN.interfaces.UNO.jalvenia).f_int_numeroRegistros(web.f_str_textoArchivo("plantillas/asw/numerorepuestos.txt"), New String() {Me.lbl_fechaRepuestos0.Text})
         End If
     End Sub
 
